@@ -49,8 +49,10 @@ Public Class ImportExportIETests
         Assert.StartsWith("<!--Ver.01-->" & vbLf & "<!DOCTYPE Bookmark-file-1>", File.ReadAllText(strExportPath))
         Dim dtbReloaded As DataTable = New ImportExportIE().LoadFavorites(strExportPath)
         Assert.Equal(2, dtbReloaded.Rows.Count)
-        AssertRow(dtbReloaded.Rows(0), "http://one.example/", "1100000001", "1100000002", "1100000003", "First site")
-        AssertRow(dtbReloaded.Rows(1), "http://two.example/page?a=1", "1200000001", "1200000002", "1200000003", "Edited title")
+        For intRow As Integer = 0 To 1
+            Assert.Equal(dtbFavorites.Rows(intRow).ItemArray, dtbReloaded.Rows(intRow).ItemArray)
+        Next
+        Assert.Equal("Edited title", dtbReloaded.Rows(1)("TITLE"))
     End Sub
 
     <Fact>
