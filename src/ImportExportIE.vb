@@ -121,59 +121,59 @@ Public Class ImportExportIE
         Dim intItemIndex As Integer
 
         ''Open the file fpr reading. 
-        Dim srdFile As StreamReader = File.OpenText(strFilePath)
+        Using srdFile As StreamReader = File.OpenText(strFilePath)
 
-        ''Set up columns in data table.
-        dtbFavoriteItems.Columns.Add("URL")
-        dtbFavoriteItems.Columns.Add("ADD_DATE")
-        dtbFavoriteItems.Columns.Add("LAST_VISIT")
-        dtbFavoriteItems.Columns.Add("LAST_MODIFIED")
-        dtbFavoriteItems.Columns.Add("TITLE")
+            ''Set up columns in data table.
+            dtbFavoriteItems.Columns.Add("URL")
+            dtbFavoriteItems.Columns.Add("ADD_DATE")
+            dtbFavoriteItems.Columns.Add("LAST_VISIT")
+            dtbFavoriteItems.Columns.Add("LAST_MODIFIED")
+            dtbFavoriteItems.Columns.Add("TITLE")
 
-        ''Read entire file in to favorites items.
-        While srdFile.Peek <> -1
-            Dim strLine As String = srdFile.ReadLine
-            If strLine.IndexOf("<DT>") > 0 Then
-                Dim astrWork() As String = strLine.Split(New Char() {""""c})
-                Dim astrURLInfo() As String = New String() {"", "", "", "", ""}
+            ''Read entire file in to favorites items.
+            While srdFile.Peek <> -1
+                Dim strLine As String = srdFile.ReadLine
+                If strLine.IndexOf("<DT><A") > ITEM_NOT_FOUND Then
+                    Dim astrWork() As String = strLine.Split(New Char() {""""c})
+                    Dim astrURLInfo() As String = New String() {"", "", "", "", ""}
 
-                ''Extract information, assuming it occurs in this order:
-                ''URL
-                ''ADD_DATE
-                ''LAST_VISIT
-                ''LAST_MODIFIED
-                ''TITLE 
-                For intItemIndex = 0 To astrWork.GetUpperBound(0)
-                    If astrWork(intItemIndex).IndexOf("HREF") > ITEM_NOT_FOUND Then
-                        ''Favorite item URL found.
-                        intItemIndex += 1   ''Move pointer to next row. 
-                        astrURLInfo(0) = astrWork(intItemIndex).Trim
-                    ElseIf astrWork(intItemIndex).IndexOf("ADD_DATE") > ITEM_NOT_FOUND Then
-                        ''Add Data found. 
-                        intItemIndex += 1   ''Skip to next item.
-                        astrURLInfo(1) = astrWork(intItemIndex).Trim
-                    ElseIf astrWork(intItemIndex).IndexOf("LAST_VISIT") > ITEM_NOT_FOUND Then
-                        ''Last Visit date found. 
-                        intItemIndex += 1   ''Move to next item
-                        astrURLInfo(2) = astrWork(intItemIndex).Trim
-                    ElseIf astrWork(intItemIndex).IndexOf("LAST_MODIFIED") > ITEM_NOT_FOUND Then
-                        ''Last Modified date found. 
-                        intItemIndex += 1   ''Move to next item.
-                        astrURLInfo(3) = astrWork(intItemIndex).Trim
-                    ElseIf astrWork(intItemIndex).IndexOf(">") > ITEM_NOT_FOUND Then
-                        ''Title for favorite found.
-                        strLine = astrWork(intItemIndex).Trim
-                        strLine = strLine.Substring(1)
-                        strLine = strLine.Substring(0, strLine.Length - 4)
-                        astrURLInfo(4) = strLine
-                        Exit For
-                    End If
-                Next
+                    ''Extract information, assuming it occurs in this order:
+                    ''URL
+                    ''ADD_DATE
+                    ''LAST_VISIT
+                    ''LAST_MODIFIED
+                    ''TITLE 
+                    For intItemIndex = 0 To astrWork.GetUpperBound(0)
+                        If astrWork(intItemIndex).IndexOf("HREF") > ITEM_NOT_FOUND Then
+                            ''Favorite item URL found.
+                            intItemIndex += 1   ''Move pointer to next row. 
+                            astrURLInfo(0) = astrWork(intItemIndex).Trim
+                        ElseIf astrWork(intItemIndex).IndexOf("ADD_DATE") > ITEM_NOT_FOUND Then
+                            ''Add Data found. 
+                            intItemIndex += 1   ''Skip to next item.
+                            astrURLInfo(1) = astrWork(intItemIndex).Trim
+                        ElseIf astrWork(intItemIndex).IndexOf("LAST_VISIT") > ITEM_NOT_FOUND Then
+                            ''Last Visit date found. 
+                            intItemIndex += 1   ''Move to next item
+                            astrURLInfo(2) = astrWork(intItemIndex).Trim
+                        ElseIf astrWork(intItemIndex).IndexOf("LAST_MODIFIED") > ITEM_NOT_FOUND Then
+                            ''Last Modified date found. 
+                            intItemIndex += 1   ''Move to next item.
+                            astrURLInfo(3) = astrWork(intItemIndex).Trim
+                        ElseIf astrWork(intItemIndex).IndexOf(">") > ITEM_NOT_FOUND Then
+                            ''Title for favorite found.
+                            strLine = astrWork(intItemIndex).Trim
+                            strLine = strLine.Substring(1)
+                            strLine = strLine.Substring(0, strLine.Length - 4)
+                            astrURLInfo(4) = strLine
+                            Exit For
+                        End If
+                    Next
 
-                dtbFavoriteItems.Rows.Add(astrURLInfo)
-            End If
-        End While
-        srdFile.Close()
+                    dtbFavoriteItems.Rows.Add(astrURLInfo)
+                End If
+            End While
+        End Using
 
         Return dtbFavoriteItems
     End Function

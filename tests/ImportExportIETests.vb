@@ -3,14 +3,17 @@ Imports Xunit
 
 Public Class ImportExportIETests
 
-    ''A file in the form Internet Explorer exports its favorites.
+    ''A file in the form Internet Explorer exports its favorites, with a folder whose header line is no favorite.
     Private Const IE_EXPORT As String =
         "<!DOCTYPE NETSCAPE-Bookmark-file-1>" & vbLf &
         "<TITLE>Bookmarks</TITLE>" & vbLf &
         "<H1>Bookmarks</H1>" & vbLf &
         "<DL><p>" & vbLf &
         "    <DT><A HREF=""http://one.example/"" ADD_DATE=""1100000001"" LAST_VISIT=""1100000002"" LAST_MODIFIED=""1100000003"">First site</A>" & vbLf &
-        "    <DT><A HREF=""http://two.example/page?a=1"" ADD_DATE=""1200000001"" LAST_VISIT=""1200000002"" LAST_MODIFIED=""1200000003"">Second site</A>" & vbLf &
+        "    <DT><H3 FOLDED ADD_DATE=""1200000000"">A folder</H3>" & vbLf &
+        "    <DL><p>" & vbLf &
+        "        <DT><A HREF=""http://two.example/page?a=1"" ADD_DATE=""1200000001"" LAST_VISIT=""1200000002"" LAST_MODIFIED=""1200000003"">Second site</A>" & vbLf &
+        "    </DL><p>" & vbLf &
         "</DL><p>" & vbLf
 
     Private Function WriteTempFile(ByVal strText As String) As String
@@ -24,7 +27,7 @@ Public Class ImportExportIETests
     End Sub
 
     <Fact>
-    Public Sub LoadFavorites_ReadsEachFavoriteLineAndSkipsTheRest()
+    Public Sub LoadFavorites_ReadsEachFavoriteLineAndSkipsFoldersAndTheRest()
         Dim dtbFavorites As DataTable = New ImportExportIE().LoadFavorites(WriteTempFile(IE_EXPORT))
 
         Assert.Equal(2, dtbFavorites.Rows.Count)
