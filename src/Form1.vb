@@ -21,13 +21,13 @@ Public Class Form1
     ''' failure through ErrorMessage, so the error box shows.
     ''' </summary>
     Private Sub ExportFile(ByVal strFileName As String)
-        Dim frmExportFavorites As New ImportExportIE
-        If frmExportFavorites.ExportFavorites(m_dtbFavorites, strFileName) = True Then
+        Dim ieExporter As New ImportExportIE
+        If ieExporter.ExportFavorites(m_dtbFavorites, strFileName) = True Then
             ''Success!
             MessageBox.Show("The favorites were exported successfully!", "Cool!", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             ''File rwrite failed.
-            MessageBox.Show("An error occurred when exporting the file. Please try again or contact support." & ControlChars.NewLine & ControlChars.NewLine & "The error was:" & ControlChars.NewLine & frmExportFavorites.ErrorMessage, "Bummer!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("An error occurred when exporting the file. Please try again or contact support." & ControlChars.NewLine & ControlChars.NewLine & "The error was:" & ControlChars.NewLine & ieExporter.ErrorMessage, "Bummer!", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
 
