@@ -147,25 +147,25 @@ Public Class ImportExportIE
                         If astrWork(intItemIndex).IndexOf("HREF") > ITEM_NOT_FOUND Then
                             ''Favorite item URL found.
                             intItemIndex += 1   ''Move pointer to next row. 
-                            astrURLInfo(0) = astrWork(intItemIndex).Trim
+                            astrURLInfo(URL_INFO.URL) = astrWork(intItemIndex).Trim
                         ElseIf astrWork(intItemIndex).IndexOf("ADD_DATE") > ITEM_NOT_FOUND Then
                             ''Add Data found. 
                             intItemIndex += 1   ''Skip to next item.
-                            astrURLInfo(1) = astrWork(intItemIndex).Trim
+                            astrURLInfo(URL_INFO.ADD_DATE) = astrWork(intItemIndex).Trim
                         ElseIf astrWork(intItemIndex).IndexOf("LAST_VISIT") > ITEM_NOT_FOUND Then
                             ''Last Visit date found. 
                             intItemIndex += 1   ''Move to next item
-                            astrURLInfo(2) = astrWork(intItemIndex).Trim
+                            astrURLInfo(URL_INFO.LAST_VISIT) = astrWork(intItemIndex).Trim
                         ElseIf astrWork(intItemIndex).IndexOf("LAST_MODIFIED") > ITEM_NOT_FOUND Then
                             ''Last Modified date found. 
                             intItemIndex += 1   ''Move to next item.
-                            astrURLInfo(3) = astrWork(intItemIndex).Trim
+                            astrURLInfo(URL_INFO.LAST_MODIFIED) = astrWork(intItemIndex).Trim
                         ElseIf astrWork(intItemIndex).IndexOf(">") > ITEM_NOT_FOUND Then
                             ''Title for favorite found.
                             strLine = astrWork(intItemIndex).Trim
                             strLine = strLine.Substring(1)
                             strLine = strLine.Substring(0, strLine.Length - 4)
-                            astrURLInfo(4) = strLine
+                            astrURLInfo(URL_INFO.TITLE) = strLine
                             Exit For
                         End If
                     Next
