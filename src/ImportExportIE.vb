@@ -49,8 +49,6 @@ Public Class ImportExportIE
 
         boolExportFavorites = False
         Try
-            Dim File As File
-
             ''Write file header. 
             strResult.Append("<!--Ver.01-->")
             strResult.Append(ControlChars.Lf)
@@ -102,7 +100,6 @@ Public Class ImportExportIE
             swFile.Write(strResult.ToString)
             swFile.Close()
             swFile = Nothing
-            File = Nothing
 
             boolExportFavorites = True
         Catch ex As Exception
